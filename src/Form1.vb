@@ -277,12 +277,14 @@ Public Class Form1
 
     Private Sub btCallBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCallBack.Click
         ' einfachen Callback Zeiger initialisieren
+        mySimpleVarCallback = New SimpleVarCallback(AddressOf Me.SimpleVarCallbackImpl)
         myVarChangeCallback = New VarCallback(AddressOf Me.VarChangeCallbackImpl)
         ' Each delegate is stored in its field before it is handed to the library, so it is
         ' already referenced when the native side gets the pointer.
         myVarUpdateCallback = New VarCallback(AddressOf Me.VarUpdateCallbackImpl)
 
         ' einfache Callback Funktion einsetzen
+        SetSimpleVarCallback(mySimpleVarCallback)
         SetVarChangeCallback(myVarChangeCallback)
         SetVarUpdateCallback(myVarUpdateCallback)
     End Sub

@@ -6,6 +6,20 @@ Public Class Form1Tests
 
     Private ReadOnly Form As New Form1()
 
+    ' The library keeps the callbacks that Start CallBack hands it; the callback test takes them back
+    ' before its form is closed.
+    <DllImport("TRIXI.dll")>
+    Private Shared Sub SetSimpleVarCallback(ByVal svc As IntPtr)
+    End Sub
+
+    <DllImport("TRIXI.dll")>
+    Private Shared Sub SetVarChangeCallback(ByVal vc As IntPtr)
+    End Sub
+
+    <DllImport("TRIXI.dll")>
+    Private Shared Sub SetVarUpdateCallback(ByVal vc As IntPtr)
+    End Sub
+
     Shared Sub New()
         TrixiServer.Server.Start(3773)
     End Sub
@@ -175,6 +189,28 @@ Public Class Form1Tests
         Type("tbScriptExID", "21")
         Click("btScriptEx")
         Assert.True(Box("cbScriptEx").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub StartCallBackShowsTheCallbacksOfASend()
+        Click("btConnect")
+        Click("btCallBack")
+        Type("tbWIID", "12")
+        Click("btReceiveInteger")
+        Dim value As String = CStr(CInt(Read("tbWriteInteger")) + 1)
+        Type("tbWriteInteger", value)
+        Try
+            Click("btSendInteger")
+            Dim update As String = "VarUpdateCallback: 12   " & value & vbCrLf
+            Dim shown As String = update & "SimpleVarCallback: 12" & vbCrLf & "VarChangeCallback: 12   " & value & vbCrLf
+            Assert.Equal(shown, Read("tbCallBack"))
+            Click("btSendInteger")
+            Assert.Equal(shown & update, Read("tbCallBack"))
+        Finally
+            SetSimpleVarCallback(IntPtr.Zero)
+            SetVarChangeCallback(IntPtr.Zero)
+            SetVarUpdateCallback(IntPtr.Zero)
+        End Try
     End Sub
 
     <Fact>
