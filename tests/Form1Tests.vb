@@ -45,7 +45,8 @@ Public Class Form1Tests
         Return CType(Form.Controls.Find(name, True)(0), CheckBox)
     End Function
 
-    ' Clicks the button and returns the text of the message box that it shows, closed here, or Nothing.
+    ' Clicks the button and returns the text of the message box that it shows, closed here, or Nothing
+    ' (Mono's message box keeps its text in msgbox_text).
     Private Function Click(ByVal name As String) As String
         Dim shown As String = Nothing
         Dim closer As New Timer With {.Interval = 50}
@@ -58,8 +59,11 @@ Public Class Form1Tests
                                     Next
                                 End Sub
         closer.Start()
-        CType(Form.Controls.Find(name, True)(0), Button).PerformClick()
-        closer.Dispose()
+        Try
+            CType(Form.Controls.Find(name, True)(0), Button).PerformClick()
+        Finally
+            closer.Dispose()
+        End Try
         Return shown
     End Function
 
