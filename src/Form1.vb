@@ -293,17 +293,28 @@ Public Class Form1
     ' CallBack Funktionen
 
     Public Sub SimpleVarCallbackImpl(ByVal ID As Integer)
-        ' The callbacks write to tbCallBack directly, without Invoke. This works only because
-        ' Form1_Load turns off CheckForIllegalCrossThreadCalls, so that line must stay while these
-        ' methods touch the control.
+        ' The library may call back on a thread of its own. The callbacks then hand themselves to the
+        ' form's thread with BeginInvoke, so that only that thread writes to tbCallBack, line by line.
+        If InvokeRequired Then
+            BeginInvoke(New SimpleVarCallback(AddressOf SimpleVarCallbackImpl), ID)
+            Return
+        End If
         tbCallBack.Text = tbCallBack.Text & "SimpleVarCallback: " & ID & vbCrLf
     End Sub
 
     Public Sub VarChangeCallbackImpl(ByVal ID As Integer, ByVal Time As Double, ByVal Value As String)
+        If InvokeRequired Then
+            BeginInvoke(New VarCallback(AddressOf VarChangeCallbackImpl), ID, Time, Value)
+            Return
+        End If
         tbCallBack.Text = tbCallBack.Text & "VarChangeCallback: " & ID & "   " & Value & vbCrLf
     End Sub
 
     Public Sub VarUpdateCallbackImpl(ByVal ID As Integer, ByVal Time As Double, ByVal Value As String)
+        If InvokeRequired Then
+            BeginInvoke(New VarCallback(AddressOf VarUpdateCallbackImpl), ID, Time, Value)
+            Return
+        End If
         tbCallBack.Text = tbCallBack.Text & "VarUpdateCallback: " & ID & "   " & Value & vbCrLf
     End Sub
     ' -----------------------------------------------------------------------------------------------------------------------------------------

@@ -7,7 +7,11 @@ Public Class Form1Tests
     Private ReadOnly Form As New Form1()
 
     ' The library keeps the callbacks that Start CallBack hands it; the callback test takes them back
-    ' before its form is closed.
+    ' before its form is closed. It also writes from a thread of its own, on which the library calls back.
+    <DllImport("TRIXI.dll")>
+    Private Shared Function WriteInteger(ByVal VariableID As Integer, ByVal Value As Integer) As Integer
+    End Function
+
     <DllImport("TRIXI.dll")>
     Private Shared Sub SetSimpleVarCallback(ByVal svc As IntPtr)
     End Sub
@@ -210,6 +214,17 @@ Public Class Form1Tests
             Assert.Equal(shown, Read("tbCallBack"))
             Click("btSendInteger")
             Assert.Equal(shown & update, Read("tbCallBack"))
+
+            Dim writers As New List(Of Threading.Thread)
+            AddHandler Form.Controls.Find("tbCallBack", True)(0).TextChanged, Sub() writers.Add(Threading.Thread.CurrentThread)
+            Dim later As Integer = CInt(value) + 1
+            Dim other As New Threading.Thread(Sub() WriteInteger(12, later))
+            other.Start()
+            other.Join()
+            Application.DoEvents()
+            Assert.Equal(shown & update & "VarUpdateCallback: 12   " & later & vbCrLf & "SimpleVarCallback: 12" & vbCrLf &
+                         "VarChangeCallback: 12   " & later & vbCrLf, Read("tbCallBack"))
+            Assert.All(writers, Sub(writer) Assert.Same(Threading.Thread.CurrentThread, writer))
         Finally
             SetSimpleVarCallback(IntPtr.Zero)
             SetVarChangeCallback(IntPtr.Zero)
