@@ -26,7 +26,7 @@ Partial Class Form1
         Me.btLogFile = New System.Windows.Forms.Button
         Me.btIsOnline = New System.Windows.Forms.Button
         Me.tbIP = New System.Windows.Forms.TextBox
-        Me.tbDisconnect = New System.Windows.Forms.Button
+        Me.btDisconnect = New System.Windows.Forms.Button
         Me.lbDisIP = New System.Windows.Forms.Label
         Me.btConnect = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
@@ -52,7 +52,7 @@ Partial Class Form1
         Me.tbWFID = New System.Windows.Forms.TextBox
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.cbBoolean = New System.Windows.Forms.CheckBox
-        Me.tbReceiveBoolean = New System.Windows.Forms.Button
+        Me.btReceiveBoolean = New System.Windows.Forms.Button
         Me.btSendBoolean = New System.Windows.Forms.Button
         Me.Label6 = New System.Windows.Forms.Label
         Me.tbWBID = New System.Windows.Forms.TextBox
@@ -105,7 +105,7 @@ Partial Class Form1
         Me.GroupBox1.Controls.Add(Me.btLogFile)
         Me.GroupBox1.Controls.Add(Me.btIsOnline)
         Me.GroupBox1.Controls.Add(Me.tbIP)
-        Me.GroupBox1.Controls.Add(Me.tbDisconnect)
+        Me.GroupBox1.Controls.Add(Me.btDisconnect)
         Me.GroupBox1.Controls.Add(Me.lbDisIP)
         Me.GroupBox1.Controls.Add(Me.btConnect)
         Me.GroupBox1.Location = New System.Drawing.Point(23, 15)
@@ -141,14 +141,14 @@ Partial Class Form1
         Me.tbIP.TabIndex = 5
         Me.tbIP.Text = "192.168.2.103"
         '
-        'tbDisconnect
+        'btDisconnect
         '
-        Me.tbDisconnect.Location = New System.Drawing.Point(95, 45)
-        Me.tbDisconnect.Name = "tbDisconnect"
-        Me.tbDisconnect.Size = New System.Drawing.Size(80, 50)
-        Me.tbDisconnect.TabIndex = 7
-        Me.tbDisconnect.Text = "Disconnect"
-        Me.tbDisconnect.UseVisualStyleBackColor = True
+        Me.btDisconnect.Location = New System.Drawing.Point(95, 45)
+        Me.btDisconnect.Name = "btDisconnect"
+        Me.btDisconnect.Size = New System.Drawing.Size(80, 50)
+        Me.btDisconnect.TabIndex = 7
+        Me.btDisconnect.Text = "Disconnect"
+        Me.btDisconnect.UseVisualStyleBackColor = True
         '
         'lbDisIP
         '
@@ -366,7 +366,7 @@ Partial Class Form1
         'GroupBox5
         '
         Me.GroupBox5.Controls.Add(Me.cbBoolean)
-        Me.GroupBox5.Controls.Add(Me.tbReceiveBoolean)
+        Me.GroupBox5.Controls.Add(Me.btReceiveBoolean)
         Me.GroupBox5.Controls.Add(Me.btSendBoolean)
         Me.GroupBox5.Controls.Add(Me.Label6)
         Me.GroupBox5.Controls.Add(Me.tbWBID)
@@ -387,14 +387,14 @@ Partial Class Form1
         Me.cbBoolean.Text = "Boolean"
         Me.cbBoolean.UseVisualStyleBackColor = True
         '
-        'tbReceiveBoolean
+        'btReceiveBoolean
         '
-        Me.tbReceiveBoolean.Location = New System.Drawing.Point(116, 87)
-        Me.tbReceiveBoolean.Name = "tbReceiveBoolean"
-        Me.tbReceiveBoolean.Size = New System.Drawing.Size(100, 50)
-        Me.tbReceiveBoolean.TabIndex = 18
-        Me.tbReceiveBoolean.Text = "Receive"
-        Me.tbReceiveBoolean.UseVisualStyleBackColor = True
+        Me.btReceiveBoolean.Location = New System.Drawing.Point(116, 87)
+        Me.btReceiveBoolean.Name = "btReceiveBoolean"
+        Me.btReceiveBoolean.Size = New System.Drawing.Size(100, 50)
+        Me.btReceiveBoolean.TabIndex = 18
+        Me.btReceiveBoolean.Text = "Receive"
+        Me.btReceiveBoolean.UseVisualStyleBackColor = True
         '
         'btSendBoolean
         '
@@ -762,7 +762,7 @@ Partial Class Form1
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents tbIP As System.Windows.Forms.TextBox
-    Friend WithEvents tbDisconnect As System.Windows.Forms.Button
+    Friend WithEvents btDisconnect As System.Windows.Forms.Button
     Friend WithEvents lbDisIP As System.Windows.Forms.Label
     Friend WithEvents btConnect As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
@@ -789,7 +789,7 @@ Partial Class Form1
     Friend WithEvents tbWFID As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents cbBoolean As System.Windows.Forms.CheckBox
-    Friend WithEvents tbReceiveBoolean As System.Windows.Forms.Button
+    Friend WithEvents btReceiveBoolean As System.Windows.Forms.Button
     Friend WithEvents btSendBoolean As System.Windows.Forms.Button
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents tbWBID As System.Windows.Forms.TextBox

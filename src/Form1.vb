@@ -125,7 +125,7 @@ Public Class Form1
 
     ' Disconnect Button
     ' --------------------------------------------------------------
-    Private Sub tbDisconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbDisconnect.Click
+    Private Sub btDisconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDisconnect.Click
         Disconnect()
     End Sub
 
@@ -206,7 +206,7 @@ Public Class Form1
         WriteBoolean(CType(tbWBID.Text, Integer), cbBoolean.Checked)
     End Sub
 
-    Private Sub tbReceiveBoolean_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbReceiveBoolean.Click
+    Private Sub btReceiveBoolean_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btReceiveBoolean.Click
         cbBoolean.Checked = ReadBoolean(CType(tbWBID.Text, Integer))
     End Sub
 

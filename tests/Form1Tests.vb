@@ -87,7 +87,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub DisconnectLeavesTheLibraryOffline()
         Click("btConnect")
-        Assert.Null(Click("tbDisconnect"))
+        Assert.Null(Click("btDisconnect"))
         Assert.Equal("Is Offline!!", Click("btIsOnline"))
     End Sub
 
@@ -146,7 +146,7 @@ Public Class Form1Tests
             Box("cbBoolean").Checked = value
             Click("btSendBoolean")
             Box("cbBoolean").Checked = Not value
-            Click("tbReceiveBoolean")
+            Click("btReceiveBoolean")
             Assert.Equal(value, Box("cbBoolean").Checked)
         Next
     End Sub
